@@ -1,0 +1,85 @@
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.IO
+
+Module modListen
+
+
+    Sub listenTCP()
+        Dim stream As NetworkStream = tcpClient.GetStream
+        Dim bytes(tcpClient.ReceiveBufferSize) As Byte
+        Dim bytesByte(0) As Byte
+        Dim bytesi, letztebytes, ii, oldi, anzahl As Integer
+
+        letztebytes = 0
+        oldi = 0
+        anzahl = 0
+        Do
+            bytesi = stream.Read(bytes, 0, tcpClient.ReceiveBufferSize)
+            If bytesi > 0 Then
+                Dim jj As Integer = 0
+
+                If anzahl > 0 Then
+                    For j As Integer = anzahl To (letztebytes)
+                        bytesByte(j) = bytes(jj)
+                        jj += 1
+
+                    Next
+
+                End If
+                anzahl = 0
+                letztebytes = bytes(0) - 1
+
+                Do
+                    ReDim bytesByte(letztebytes)
+                    For ii = 0 To (letztebytes)
+
+                        bytesByte(ii) = bytes(jj)
+                        jj += 1
+
+
+                    Next
+                    Console.WriteLine(PACKETTYPES(bytesByte, bytesByte(1), bytesByte(3)))
+                    letztebytes = bytes(jj) - 1
+                    oldi = (jj + letztebytes) - bytesi
+                Loop Until (jj + letztebytes >= bytesi Or letztebytes <= 0)
+                If oldi > 0 And letztebytes > 0 Then
+                    ReDim bytesByte(letztebytes)
+                    For ii = 0 To (letztebytes)
+
+                        bytesByte(ii) = bytes(jj)
+                        jj += 1
+                        anzahl += 1
+                    Next
+                End If
+
+            End If
+        Loop Until stream Is Nothing
+
+
+    End Sub
+
+    Public IP As String
+    Public port As Integer
+
+    Sub ListenUDP()
+        Static dof As Boolean = False
+
+        Dim ipe As New IPEndPoint(IPAddress.Parse(modListen.IP), modListen.port)
+
+        Do Until dof = True
+
+            Dim myByte As Byte() = receivingUdpClient.Receive(ipe)
+
+            If myByte.GetLength(0) = 92 Then
+                aOG(myByte)
+            Else
+                aMCI(myByte)
+
+            End If
+
+        Loop
+
+    End Sub
+
+End Module

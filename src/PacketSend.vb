@@ -89,5 +89,13 @@ Module PacketSend
         Public AutoReconnect As Boolean
     End Structure
 
+    Public Enum E_TINY
+        TINY_SST = 7
+        TINY_NPL = 14
+    End Enum
+
+    Public Enum E_SMALL
+        SMALL_SSG = 2
+    End Enum
 
 End Module

@@ -12,7 +12,7 @@ Partial Public Class frmTool
 
             ' The second interface is set up on the port one above the TCP port, so 29999 gives
             ' 30000.
-            InSimInit(Port + 1, 44, Pass.ToString, " InSim-Tool")
+            send.InSimInit(Port + 1, 44, Pass.ToString, " InSim-Tool")
 
             'Threads starten
             trdListenerTCP.Start()

@@ -57,6 +57,21 @@ Public Class frmTrack
         Next d
     End Sub
 
+    ''' <summary>
+    ''' Clears Box1 and draws the nodes that StreckeEinlesen read, on the same scale and origin as
+    ''' AutoEinzeichnen, so the car sits on the track.
+    ''' </summary>
+    Public Sub StreckeZeichnen()
+        For i As Integer = 0 To (Anzahl - 1)
+            myPoints(i) = New Point(300 + TrackNodes(i).centreX / txtZoom.Text, 300 - TrackNodes(i).centreY / txtZoom.Text)
+        Next i
+
+        Dim myGrafic As Graphics
+        myGrafic = Graphics.FromHwnd(Box1.Handle)
+        myGrafic.Clear(Box1.BackColor)
+        myGrafic.DrawPolygon(Pens.Black, myPoints)
+    End Sub
+
     Public Sub AutoEinzeichnen(ByVal x, ByVal y)
 
 

@@ -50,6 +50,7 @@ Module receive
         FahrerAnzahl = sSTA.NumP
         ReDim PitLaneTime(1, FahrerAnzahl - 1)
         ReDim DriverList(6, FahrerAnzahl - 1)
+        FahrerZähler = 0
         Select Case sSTA.RaceInProg
             Case 0
                 FahrModus = "Kein Rennen"
@@ -183,7 +184,6 @@ Module receive
             'Vordermann und Hintermann: Position
             If Trackinfo(Offset).Position = AktPosition - 1 Then
                 IDVor = Trackinfo(Offset).UniqueId
-                AktLap = Trackinfo(Offset).Lap
             End If
             If Trackinfo(Offset).Position = AktPosition + 1 Then
                 IDHinter = Trackinfo(Offset).UniqueId
@@ -195,6 +195,7 @@ Module receive
                 AktDriverNode = Trackinfo(Offset).Node
                 AktDriverSpeed = Trackinfo(Offset).Speed * 3.6
                 AktPosition = Trackinfo(Offset).Position
+                AktLap = Trackinfo(Offset).Lap
                 ActDriverX = Trackinfo(Offset).X
                 ActDriverY = Trackinfo(Offset).Y
                 FrontDriverName = DriverName(IDVor)
@@ -324,14 +325,16 @@ Module receive
         RPM = Format(og.RPM, "###0000")
         fuel = Format(og.Fuel * 100, "##0.00") & " %"
         Select Case og.Gear
-            Case -1
-                Gear = "R"
             Case 0
+                Gear = "R"
+            Case 1
                 Gear = "N"
             Case 1 To 8
                 Gear = og.Gear - 1
         End Select
         Racetime = og.Time
+        DM1 = og.Display1
+        DM2 = og.Display2
 
         Exit Sub
     End Sub

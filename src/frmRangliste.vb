@@ -1,5 +1,5 @@
 ''' <summary>
-''' lstRanking sorts rows alphabetically by Pos text, so "10" lists before "2".
+''' lstRanking sorts rows by Pos text; aMCI pads it to two digits, so "02" lists before "10".
 ''' </summary>
 Class frmRangliste
 

@@ -70,6 +70,7 @@ Public Class frmTrack
         myGrafic = Graphics.FromHwnd(Box1.Handle)
         myGrafic.Clear(Box1.BackColor)
         myGrafic.DrawPolygon(Pens.Black, myPoints)
+        myGrafic.Dispose()
     End Sub
 
     Public Sub AutoEinzeichnen(ByVal x, ByVal y)
@@ -94,7 +95,7 @@ Public Class frmTrack
         Dim s As SolidBrush = New SolidBrush(Color.Black)
         Dim p As PointF = New PointF(gX, gY)
         myGrafic.DrawString(sText, f, s, p)
-
+        f.Dispose() : s.Dispose() : myGrafic.Dispose()
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick

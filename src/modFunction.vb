@@ -134,12 +134,11 @@ Module modFunction
         sMeldung = Replace(sMeldung, "^c", ":")
         sMeldung = Replace(sMeldung, "^d", "\")
         sMeldung = Replace(sMeldung, "^l", "<")
+        ' This runs before "^q" becomes "?", so a question mark sent as "^q" stays one.
+        sMeldung = Replace(sMeldung, "?", "ö")
         sMeldung = Replace(sMeldung, "^q", "?")
         sMeldung = Replace(sMeldung, "^r", ">")
         sMeldung = Replace(sMeldung, "^s", "/")
-        ' This runs after "^q" has become "?", so every "?" present at this point is replaced,
-        ' including those produced by "^q".
-        sMeldung = Replace(sMeldung, "?", "ö")
         sMeldung = Replace(sMeldung, "^t", Chr(34))
         sMeldung = Replace(sMeldung, "^v", "|")
         ' "^0" to "^9" are removed without replacement, for example "^1Red^7Name" becomes

@@ -25,12 +25,12 @@ Module modListen
                         jj += 1
 
                     Next
-
+                    Console.WriteLine(PACKETTYPES(bytesByte, bytesByte(1), bytesByte(3)))
                 End If
                 anzahl = 0
-                letztebytes = bytes(0) - 1
+                letztebytes = bytes(jj) - 1
 
-                Do
+                Do Until (jj + letztebytes >= bytesi Or letztebytes <= 0)
                     ReDim bytesByte(letztebytes)
                     For ii = 0 To (letztebytes)
 
@@ -42,10 +42,10 @@ Module modListen
                     Console.WriteLine(PACKETTYPES(bytesByte, bytesByte(1), bytesByte(3)))
                     letztebytes = bytes(jj) - 1
                     oldi = (jj + letztebytes) - bytesi
-                Loop Until (jj + letztebytes >= bytesi Or letztebytes <= 0)
-                If oldi > 0 And letztebytes > 0 Then
+                Loop
+                If jj < bytesi And letztebytes > 0 Then
                     ReDim bytesByte(letztebytes)
-                    For ii = 0 To (letztebytes)
+                    For ii = 0 To (bytesi - jj - 1)
 
                         bytesByte(ii) = bytes(jj)
                         jj += 1
@@ -54,7 +54,7 @@ Module modListen
                 End If
 
             End If
-        Loop Until stream Is Nothing
+        Loop Until stream Is Nothing Or bytesi = 0
 
 
     End Sub

@@ -359,7 +359,7 @@ Module receive
         iMin = Wert \ 1000
         iSec = Trim(Str(iMin \ 60))
         iSecPart = AddZeroes(Trim(Str(iMin - (60 * (iMin \ 60)))))
-        iTen = AddZeroes(Trim((Str(Wert - (iMin * 1000))) / 10))
+        iTen = AddZeroes(Trim((Str(Wert - (iMin * 1000))) \ 10))
         Sec = iSec & ":" & iSecPart & "." & iTen
         Time = Sec
     End Function

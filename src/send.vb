@@ -140,7 +140,7 @@ Module send
         Dim NetStream As NetworkStream = tcpClient.GetStream
         sTiny.Size = 4
         sTiny.Type = 3
-        sTiny.ReqI = 1
+        sTiny.ReqI = ReqI
         sTiny.SubT = SubT
 
         Dim Size As Integer = Marshal.SizeOf(sTiny)

@@ -46,6 +46,42 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Public Sub HostPackets_SplitAcrossReadsAreJoinedAndAClosedHostEndsTheListener()
+        Host.Start()
+        Dim listener As New TcpListener(IPAddress.Loopback, 0)
+        listener.Start()
+        Dim hostClient As TcpClient = Packet.tcpClient
+        Packet.tcpClient = New TcpClient()
+        Packet.tcpClient.Connect(IPAddress.Loopback, CType(listener.LocalEndpoint, IPEndPoint).Port)
+        Dim reader As New Thread(AddressOf listenTCP) With {.IsBackground = True}
+        reader.Start()
+        Try
+            Using other As TcpClient = listener.AcceptTcpClient()
+                Dim stream As NetworkStream = other.GetStream()
+                stream.ReadTimeout = 5000
+                Dim rst As Byte() = Pack(New PacketReceive.IS_RST With {.Size = 28, .Type = 17, .RaceLaps = 9, .NumP = 1, .Track = "BL1"})
+                Dim ism As Byte() = Pack(New PacketReceive.IS_ISM With {.Size = 40, .Type = 10, .HName = "Split over read"})
+                ' The ISM is cut in two; its second half ends a read, and the TINY_NONE comes alone.
+                For Each part As Byte() In {rst.Concat(ism.Take(20)).ToArray(), ism.Skip(20).ToArray(), New Byte() {4, 3, 0, 0}}
+                    stream.Write(part, 0, part.Length)
+                    Thread.Sleep(200)
+                Next
+                Dim reply(132 + 4 - 1) As Byte
+                Dim got As Integer = 0
+                Do While got < reply.Length
+                    got += stream.Read(reply, got, reply.Length - got)
+                Loop
+                Assert.Equal("Du bist auf Split over read", Encoding.ASCII.GetString(reply, 4, 128).TrimEnd(Chr(0)))
+                Assert.Equal(New Byte() {4, 3, 0, 0}, reply.Skip(132))
+            End Using
+            Assert.True(reader.Join(5000), "the listener goes on reading a closed connection")
+        Finally
+            Packet.tcpClient = hostClient
+            listener.Stop()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Udp_OutGaugeAndMciPacketsAreTold()
         Host.Start()
         UI.Run(Sub() Feed(Sta(1, 9), Npl(9, "Solo")))

@@ -8,7 +8,7 @@ Module Packet
     Dim SocketNO As Integer = 30000
     Public tcpClient As New TcpClient
 
-    Public receivingUdpClient = New UdpClient(30000)
+    Public receivingUdpClient = New UdpClient(SocketNO)
 
     Public RemoteIpEndPoint As New IPEndPoint(IPAddress.Any, 0)
 

@@ -12,7 +12,7 @@ Partial Public Class frmTool
 
             ' The second interface is set up on the port one above the TCP port, so 29999 gives
             ' 30000.
-            send.InSimInit(Port + 1, 44, Pass.ToString, " InSim-Tool")
+            send.InSimInit(Port + 1, 44, Pass, " InSim-Tool")
 
             'Threads starten
             trdListenerTCP.Start()
@@ -151,7 +151,7 @@ Partial Public Class frmTool
         frmDriverRaceInfo.txtDriverID.Text = AktPlayerID.ToString
         frmDriverRaceInfo.txtDriverPosition.Text = AktPosition.ToString
         frmDriverRaceInfo.txtDriverName.Text = DriverName(AktPlayerID)
-        frmDriverRaceInfo.txtDriverCar.Text = AktDriverCar.ToString
+        frmDriverRaceInfo.txtDriverCar.Text = AktDriverCar
 
         ' A value of 100000000 or more hides this row and resets its texts to "0". The same rule
         ' applies to the other best times below.
@@ -214,21 +214,21 @@ Partial Public Class frmTool
         ' A split of zero hides the label and leaves its last text in place.
         If MySPlit1 <> 0 Then
             frmSplitTimes.lblMySplit1.Visible = True
-            frmSplitTimes.lblMySplit1.Text = Time(MySPlit1).ToString
+            frmSplitTimes.lblMySplit1.Text = Time(MySPlit1)
         Else
             frmSplitTimes.lblMySplit1.Visible = False
         End If
 
         If MySPlit2 <> 0 Then
             frmSplitTimes.lblMySplit2.Visible = True
-            frmSplitTimes.lblMySplit2.Text = Time(MySPlit2).ToString
+            frmSplitTimes.lblMySplit2.Text = Time(MySPlit2)
         Else
             frmSplitTimes.lblMySplit2.Visible = False
         End If
 
         If MySPlit3 <> 0 Then
             frmSplitTimes.lblMySplit3.Visible = True
-            frmSplitTimes.lblMySplit3.Text = Time(MySPlit3).ToString
+            frmSplitTimes.lblMySplit3.Text = Time(MySPlit3)
         Else
             frmSplitTimes.lblMySplit3.Visible = False
         End If
@@ -238,7 +238,7 @@ Partial Public Class frmTool
             ' "My Lap 4".
             frmSplitTimes.Label6.Text = "My Lap " & CStr(AktLap.ToString - 1)
             frmSplitTimes.lblMyLap.Visible = True
-            frmSplitTimes.lblMyLap.Text = Time(MyLap).ToString
+            frmSplitTimes.lblMyLap.Text = Time(MyLap)
         Else
             frmSplitTimes.lblMyLap.Visible = False
             frmSplitTimes.Label6.Text = "My Lap " & AktLap.ToString

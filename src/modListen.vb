@@ -9,10 +9,9 @@ Module modListen
         Dim stream As NetworkStream = tcpClient.GetStream
         Dim bytes(tcpClient.ReceiveBufferSize) As Byte
         Dim bytesByte(0) As Byte
-        Dim bytesi, letztebytes, ii, oldi, anzahl As Integer
+        Dim bytesi, letztebytes, ii, anzahl As Integer
 
         letztebytes = 0
-        oldi = 0
         anzahl = 0
         Do
             bytesi = stream.Read(bytes, 0, tcpClient.ReceiveBufferSize)
@@ -41,7 +40,6 @@ Module modListen
                     Next
                     Console.WriteLine(PACKETTYPES(bytesByte, bytesByte(1), bytesByte(3)))
                     letztebytes = bytes(jj) - 1
-                    oldi = (jj + letztebytes) - bytesi
                 Loop
                 If jj < bytesi And letztebytes > 0 Then
                     ReDim bytesByte(letztebytes)

@@ -157,8 +157,6 @@ Module receive
             If TrackCounter = 10000 Then
                 TrackCounter = 0
             End If
-            Dim A As Integer
-            A = sMCI.NumC
             TrackList(0, TrackCounter) = Trackinfo(Offset).UniqueId
             TrackList(1, TrackCounter) = (Trackinfo(Offset).Lap * 1000) + Trackinfo(Offset).Node
             TrackList(2, TrackCounter) = Racetime
@@ -172,7 +170,6 @@ Module receive
                     End If
                     If String1.Length = 1 Then
                         String1 = "0" & String1
-                    Else : String1 = String1
                     End If
                     DriverList(3, I) = String1
                     DriverList(4, I) = Trackinfo(Offset).Lap

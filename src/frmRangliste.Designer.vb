@@ -23,7 +23,7 @@ Partial Class frmRangliste
         Me.lvDriverPosition = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
         Me.lvDriverLaps = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
         Me.lvDriverName = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
-        Me.lvDriverCar = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.lvDriverStops = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
         Me.lvDriverID = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
         Me.lvAction = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
         Me.SuspendLayout()
@@ -31,7 +31,7 @@ Partial Class frmRangliste
         'lstRanking
         '
         Me.lstRanking.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.lstRanking.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.lvDriverPosition, Me.lvDriverLaps, Me.lvDriverName, Me.lvDriverCar, Me.lvDriverID, Me.lvAction})
+        Me.lstRanking.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.lvDriverPosition, Me.lvDriverLaps, Me.lvDriverName, Me.lvDriverStops, Me.lvDriverID, Me.lvAction})
         Me.lstRanking.Dock = System.Windows.Forms.DockStyle.Fill
         Me.lstRanking.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lstRanking.Location = New System.Drawing.Point(0, 0)
@@ -58,11 +58,11 @@ Partial Class frmRangliste
         Me.lvDriverName.Text = "Name"
         Me.lvDriverName.Width = 150
         '
-        'lvDriverCar
+        'lvDriverStops
         '
-        Me.lvDriverCar.Text = "Stops"
-        Me.lvDriverCar.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
-        Me.lvDriverCar.Width = 50
+        Me.lvDriverStops.Text = "Stops"
+        Me.lvDriverStops.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.lvDriverStops.Width = 50
         '
         'lvDriverID
         '
@@ -90,7 +90,7 @@ Partial Class frmRangliste
     Friend WithEvents lvDriverPosition As System.Windows.Forms.ColumnHeader
     Friend WithEvents lvDriverLaps As System.Windows.Forms.ColumnHeader
     Friend WithEvents lvDriverName As System.Windows.Forms.ColumnHeader
-    Friend WithEvents lvDriverCar As System.Windows.Forms.ColumnHeader
+    Friend WithEvents lvDriverStops As System.Windows.Forms.ColumnHeader
     Friend WithEvents lvDriverID As System.Windows.Forms.ColumnHeader
     Friend WithEvents lvAction As System.Windows.Forms.ColumnHeader
 End Class

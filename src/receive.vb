@@ -134,15 +134,15 @@ Module receive
     End Sub
     Public Sub aMCI(Bytes() As Byte)
         Dim size As Integer = Marshal.SizeOf(sMCI)
-        Dim Bufferz As Integer = Math.Min(Bytes.Length, size)
+        Dim CopyLength As Integer = Math.Min(Bytes.Length, size)
         Dim pnt As IntPtr = Marshal.AllocHGlobal(size)
         Marshal.Copy(New Byte(size - 1) {}, 0, pnt, size)
-        Marshal.Copy(Bytes, 0, pnt, Bufferz)
+        Marshal.Copy(Bytes, 0, pnt, CopyLength)
         sMCI = CType(Marshal.PtrToStructure(pnt, sMCI.GetType), IS_MCI)
         Marshal.FreeHGlobal(pnt)
         Dim Offset As Integer
         Dim I As Integer
-        Dim String1 As String
+        Dim PositionText As String
         Dim Trackinfo(7) As CompCar
         Trackinfo(0) = sMCI.Info1
         Trackinfo(1) = sMCI.Info2
@@ -164,14 +164,14 @@ Module receive
             For I = 0 To UBound(DriverList, 2)
 
                 If DriverList(0, I) = Trackinfo(Offset).UniqueId Then
-                    String1 = Trackinfo(Offset).Position.ToString()
-                    If CDbl(String1) = 0 Then
-                        String1 = 99
+                    PositionText = Trackinfo(Offset).Position.ToString()
+                    If CDbl(PositionText) = 0 Then
+                        PositionText = 99
                     End If
-                    If String1.Length = 1 Then
-                        String1 = "0" & String1
+                    If PositionText.Length = 1 Then
+                        PositionText = "0" & PositionText
                     End If
-                    DriverList(3, I) = String1
+                    DriverList(3, I) = PositionText
                     DriverList(4, I) = Trackinfo(Offset).Lap
                     Exit For
                 End If
@@ -309,7 +309,7 @@ Module receive
         Exit Sub
     End Sub
 #End Region
-#Region "OPENGAUGE PACKETS"
+#Region "OUTGAUGE PACKETS"
     Public Sub aOG(Bytes() As Byte)
         Dim size As Integer = Marshal.SizeOf(og)
         Dim pnt As IntPtr = Marshal.AllocHGlobal(size)
@@ -348,17 +348,15 @@ Module receive
         End If
     End Function
     Function Time(ByVal Wert As Object) As String
-        Dim iMin As String
-        Dim iSec As String
+        Dim iMinutes As String
+        Dim iSeconds As String
         Dim iSecPart As String
-        Dim iTen As String
-        Dim Sec As String = ""
-        iMin = Wert \ 1000
-        iSec = Trim(Str(iMin \ 60))
-        iSecPart = AddZeroes(Trim(Str(iMin - (60 * (iMin \ 60)))))
-        iTen = AddZeroes(Trim((Str(Wert - (iMin * 1000))) \ 10))
-        Sec = iSec & ":" & iSecPart & "." & iTen
-        Time = Sec
+        Dim iHundredths As String
+        iSeconds = Wert \ 1000
+        iMinutes = Trim(Str(iSeconds \ 60))
+        iSecPart = AddZeroes(Trim(Str(iSeconds - (60 * (iSeconds \ 60)))))
+        iHundredths = AddZeroes(Trim((Str(Wert - (iSeconds * 1000))) \ 10))
+        Time = iMinutes & ":" & iSecPart & "." & iHundredths
     End Function
     Function Abstand(ByVal IDFront As Integer, ByVal Node As String, ByVal RTime As Integer) As String
         Abstand = 0
